@@ -256,7 +256,7 @@ Public Class dcJoystick
                 Me.tbYaw.Enabled = True
                 Me.tbThrottle.Enabled = True
                 AddHandler ucJ.MouseWheel, AddressOf ucJ_MouseWheel
-            Case ucJoystick.JoystickModes.ForJoystic720, ucJoystick.JoystickModes.ForJoysticT16000M
+            Case ucJoystick.JoystickModes.JoystickDriven
                 Me.nudPitch.Enabled = False
                 Me.nudRoll.Enabled = False
                 Me.nudYaw.Enabled = False

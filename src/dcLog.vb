@@ -149,7 +149,7 @@ Public Class dcLog
                         Row.ImageKey = "MSG"
                         Row.Text = ""
 
-                    Case LogItem.DataTypes.Bad
+                    Case LogItem.DataTypes.BadTransmission
                         Row.ImageKey = "BAD"
                         Row.Text = ""
                 End Select

@@ -79,13 +79,14 @@ Public Class dcMotors
                 ' oldest sample in the last slot is dropped.
                 For j% = s.Length - 1 To 1 Step -1
                     s.Samples(j%) = s.Samples(j% - 1)
-                    s.Samples(j%).x += dateSub.Milliseconds 'this will make some kind of artifacts...
+                    s.Samples(j%).x += CSng(dateSub.TotalMilliseconds)
                 Next
                 s.Samples(0).x = 0   'this is the first sample
                 s.Samples(0).y = MotorPwm(i) 'this is the first sample
             End If 'If LastInsertion = Nothing Then
             GraphPanes(i).Refresh()
         Next
+        LastInsertion = Date.Now
 
     End Sub
 End Class

@@ -6,6 +6,7 @@ Public Class dcTests
     Friend TestResultsQueue As ThreadSafeQueue
 
     Private Sub dcTests_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ApplyEnvironment(True)
     End Sub
 
     Public Sub ApplyEnvironment(ByVal TestAreaShown As Boolean)
@@ -25,20 +26,46 @@ Public Class dcTests
         End If
     End Sub
 
-    Private Sub picClose_Click(sender As Object, e As EventArgs)
+    Private Sub picClose_Click(sender As Object, e As EventArgs) Handles picClose.Click
         ApplyEnvironment(False)
     End Sub
 
-    Private Sub picClose_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub picClose_MouseEnter(sender As Object, e As EventArgs) Handles picClose.MouseEnter
         picClose.Image = My.Resources.CLOSE_HIGHL
     End Sub
 
-    Private Sub picClose_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub picClose_MouseLeave(sender As Object, e As EventArgs) Handles picClose.MouseLeave
         picClose.Image = My.Resources.CLOSE_NORM
     End Sub
 
-    Private Sub lblStartStop_Click(sender As Object, e As EventArgs)
+    Private Sub lblStartStop_Click(sender As Object, e As EventArgs) Handles lblStartStop.Click
+        If Not TestInProgress Then
+            If CStr(llFilePath.Tag) = "" Then
+                MsgBox("Παρακαλώ επιλέξτε αρχείο προορισμού.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
+                Exit Sub
+            End If
+            ' The logger opens the file first, then writes each result the quad sends.
+            TestResultsQueue = New ThreadSafeQueue
+            TestResultsQueue.Enqueue("+++" & CStr(llFilePath.Tag))
+            FileLoggerActive = True
+            AsyncStartFileLogging()
+            ' Only the RPM test is known to the protocol; the other types send nothing.
+            If cmbTestTypes.SelectedIndex = 0 Then smPrimary.SerialSend(PROTOCOL_TEST_RPM)
+            TestInProgress = True
+            lblStartStop.Image = My.Resources.STOP2
+            lblCount.Text = "0"
+            lblCount.Visible = True
+        Else
+            smPrimary.SerialSend(PROTOCOL_TEST_OFF)
+            TestResultsQueue.Enqueue("<terminate>")
+        End If
+    End Sub
 
+    ''' <summary>Καταχωρεί τα δεδομένα ενός μηνύματος TEST όσο εκτελείται η δοκιμή.</summary>
+    Friend Sub InsertTestData(ByVal Data As String)
+        If Not TestInProgress Then Exit Sub
+        TestResultsQueue.Enqueue(Data)
+        lblCount.Text = CStr(CInt(lblCount.Text) + 1)
     End Sub
 
     Public Sub FileLoggerReportResolve(ByVal Report As String)
@@ -59,7 +86,7 @@ Public Class dcTests
         Await Task.Factory.StartNew(Sub() LogToFile(progress))
     End Sub
 
-    Private Sub llFilePath_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub llFilePath_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llFilePath.LinkClicked
         If SFD.ShowDialog = Windows.Forms.DialogResult.OK Then
             llFilePath.Text = FileIO.FileSystem.GetFileInfo(SFD.FileName).Name
             llFilePath.Tag = SFD.FileName

@@ -105,7 +105,7 @@ Public Class dcVirtualQuad
     'Handshake
     Private Sub timHandshake_Tick(sender As System.Object, e As System.EventArgs) Handles timHandshake.Tick
 
-        smVirtual.SerialSend("H_SH|")
+        smVirtual.SerialSend("H_SH")
         lvLog.Items.Add("H_SH", "OUT")
         ' Disabling the timer makes it one-shot, so each request gets a single delayed reply.
         timHandshake.Enabled = False

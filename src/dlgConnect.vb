@@ -247,7 +247,7 @@ Public Class dlgConnect
                 ' The log gets the command only when connection-event logging is ticked. The time
                 ' uses a 24-hour clock with no leading hour zero, e.g. 9:05:07.
                 If frmMDI.LogForm.tsmLogConnEvents.Checked Then
-                    frmMDI.LogForm.InsertToLog(New LogItem(LogItem.DataTypes.FromPCToQuad, "H_SH", Date.Now.ToString("H:mm:ss")))
+                    frmMDI.LogForm.InsertToLog(New LogItem(LogItem.DataTypes.Outgoing, "H_SH", Date.Now.ToString("H:mm:ss")))
                 End If
 
             Case CoupleStates.Coupling 'Σύζευξη - Χωπ, όχι, απλώς επιτρέπεται να υπάρχει ανταπόκριση...
@@ -259,7 +259,7 @@ Public Class dlgConnect
                 InsertNewStatus("Γίνεται αίτημα απόζευξης...", StatusTypes.InProgress)
                 smPrimary.SerialSend("D_CP")
                 If frmMDI.LogForm.tsmLogConnEvents.Checked Then
-                    frmMDI.LogForm.InsertToLog(New LogItem(LogItem.DataTypes.FromPCToQuad, "D_CP", Date.Now.ToString("H:mm:ss")))
+                    frmMDI.LogForm.InsertToLog(New LogItem(LogItem.DataTypes.Outgoing, "D_CP", Date.Now.ToString("H:mm:ss")))
                 End If
             Case CoupleStates.Uncoupling 'Απόζευξη - Δεν πρέπει να είναι αν είμαστε στο UC ...
                 QuadStatus = CoupleStates.Coupled 'Χωρίς εντολή σύζευξης

@@ -338,5 +338,9 @@ Public Class dlgOptions
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        ' Only file profiles are written back; the built-in profile has no file.
+        If cmbProfiles.SelectedIndex <> -1 And cmbProfiles.SelectedIndex < cmbProfiles.Items.Count - 2 Then
+            SaveProfile(cmbProfiles.Text, cmbAxX.Text, cmbAxY.Text, cmbAxZ.Text, cmbAxR.Text, cmbAxU.Text, cmbAxV.Text, ProfileFilepaths(cmbProfiles.SelectedIndex))
+        End If
     End Sub
 End Class

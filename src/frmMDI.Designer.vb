@@ -286,7 +286,7 @@ Partial Class frmMDI
         DockPaneStripToolWindowGradient1.InactiveTabGradient = TabGradient7
         DockPaneStripSkin1.ToolWindowGradient = DockPaneStripToolWindowGradient1
         DockPanelSkin1.DockPaneStripSkin = DockPaneStripSkin1
-        Me.dpMain.Skin = DockPanelSkin1
+        Me.dpMain.Theme = New WeifenLuo.WinFormsUI.Docking.SkinTheme(DockPanelSkin1)
         Me.dpMain.TabIndex = 3
         '
         'frmMDI

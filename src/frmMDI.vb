@@ -47,6 +47,9 @@ Public Class frmMDI
 
     Private Sub frmMDI_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
 
+        'Show connection centre
+        If My.Settings.ConnCentreAtStartup Then dlgConnect.Show()
+
     End Sub
 
     Private Sub mnuMenuRemote_DropDownOpening(sender As Object, e As System.EventArgs) Handles mnuMenuRemote.DropDownOpening
@@ -110,6 +113,13 @@ Public Class frmMDI
 
     End Sub
 
+    Private Sub mnuRemoteReset_Click(sender As Object, e As System.EventArgs) Handles mnuRemoteReset.Click
+
+        'Reset virtual joystick
+        VJoyForm.btnReset_Click(Nothing, Nothing)
+
+    End Sub
+
     Public Sub _JoystickMenuItem_Click(sender As Object, e As EventArgs)
 
         'Open virtual joystick form
@@ -145,7 +155,8 @@ Public Class frmMDI
            VQuadForm.DockState = WeifenLuo.WinFormsUI.Docking.DockState.DockLeftAutoHide Or _
            VQuadForm.DockState = WeifenLuo.WinFormsUI.Docking.DockState.DockRightAutoHide Or _
            VQuadForm.DockState = WeifenLuo.WinFormsUI.Docking.DockState.DockTopAutoHide) Then
-            VQuadForm = New dcVirtualQuad
+            ' Only a closed (disposed) form is replaced; one never shown keeps its port and setup.
+            If VQuadForm.IsDisposed Then VQuadForm = New dcVirtualQuad
             VQuadForm.Show(dpMain, WeifenLuo.WinFormsUI.Docking.DockState.Float)
         Else
             Return

@@ -56,7 +56,7 @@ Module modCommunications
                     dlgConnect.InsertNewStatus("Σύζευξη επιτυχής.", StatusTypes.Success)
                     With frmMDI.LogForm
                         If .tsmLogConnEvents.Checked Then
-                            .InsertToLog(New LogItem(LogItem.DataTypes.System, PROTOCOL_HANDSHAKE, Date.Now.ToString(TIMESTAMP_FORMAT_STRING)))
+                            .InsertToLog(New LogItem(LogItem.DataTypes.Incoming, PROTOCOL_HANDSHAKE, Date.Now.ToString(TIMESTAMP_FORMAT_STRING)))
                         End If
                     End With
 
@@ -66,7 +66,7 @@ Module modCommunications
                     dlgConnect.InsertNewStatus("Απόζευξη επιτυχής.", StatusTypes.Success)
                     With frmMDI.LogForm
                         If .tsmLogConnEvents.Checked Then
-                            .InsertToLog(New LogItem(LogItem.DataTypes.System, PROTOCOL_DECOUPLE, Date.Now.ToString(TIMESTAMP_FORMAT_STRING)))
+                            .InsertToLog(New LogItem(LogItem.DataTypes.Incoming, PROTOCOL_DECOUPLE, Date.Now.ToString(TIMESTAMP_FORMAT_STRING)))
                         End If
                     End With
 
@@ -78,7 +78,7 @@ Module modCommunications
                     frmMDI.timPingInOff.Enabled = True
                     With frmMDI.LogForm
                         If .tsmLogPings.Checked Then
-                            .InsertToLog(New LogItem(LogItem.DataTypes.System, PROTOCOL_PING, Date.Now.ToString(TIMESTAMP_FORMAT_STRING)))
+                            .InsertToLog(New LogItem(LogItem.DataTypes.Incoming, PROTOCOL_PING, Date.Now.ToString(TIMESTAMP_FORMAT_STRING)))
                         End If
                     End With
 
@@ -160,10 +160,11 @@ Module modCommunications
                 Case PROTOCOL_HEADER_BAD
                     ' BAD is always logged as an Error, regardless of the log filter menu items.
                     ' If there is no second field, the outer Catch drops it.
-                    frmMDI.LogForm.InsertToLog(New LogItem(LogItem.DataTypes.Error, ParsedInput(1), Date.Now.ToString(TIMESTAMP_FORMAT_STRING)))
+                    frmMDI.LogForm.InsertToLog(New LogItem(LogItem.DataTypes.BadTransmission, ParsedInput(1), Date.Now.ToString(TIMESTAMP_FORMAT_STRING)))
 
                 Case PROTOCOL_HEADER_TESTDATA
                     'TestData messages are not added to the main application Log..
+                    frmMDI.TestsForm.InsertTestData(ParsedInput(1))
 
 
                 Case Else
@@ -217,8 +218,18 @@ Friend Class SerialManager
 
     Private InputQueue As New ThreadSafeQueue
 
+    ' Mono never raises SerialPort.DataReceived, so this timer hands what arrives to its handler.
+    Private WithEvents timPoll As New Timers.Timer(20)
+
     Sub New()
         Me.StartParserInBackground()
+        timPoll.Start()
+    End Sub
+
+    Private Sub timPoll_Elapsed(ByVal sender As Object, ByVal e As Timers.ElapsedEventArgs) Handles timPoll.Elapsed
+        SyncLock timPoll
+            If spSerial.IsOpen AndAlso spSerial.BytesToRead > 0 Then SerialPort_DataReceived(spSerial, Nothing)
+        End SyncLock
     End Sub
 
     ''' <summary>Parser της σειριακής είσοδου.</summary>
@@ -290,6 +301,9 @@ Friend Class SerialManager
         Catch ex As IO.IOException
             'UNEXPECTED SERIAL PORT DISCONNECT!!
             Me.SerialDisconnect(True)
+        Catch ex As TimeoutException
+            'UNEXPECTED SERIAL PORT DISCONNECT!! Mono reports a failed write as a timeout.
+            Me.SerialDisconnect(True, ex.Message)
         Catch ex As Exception
             MsgBox("Serial Send: " & vbNewLine & ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -304,6 +318,9 @@ Friend Class SerialManager
         Catch ex As IO.IOException
             'UNEXPECTED SERIAL PORT DISCONNECT!!
             Me.SerialDisconnect(True)
+        Catch ex As TimeoutException
+            'UNEXPECTED SERIAL PORT DISCONNECT!! Mono reports a failed write as a timeout.
+            Me.SerialDisconnect(True, ex.Message)
         Catch ex As Exception
             MsgBox("Serial Send <NoWrap>: " & vbNewLine & ex.Message, MsgBoxStyle.Critical)
         End Try

@@ -298,7 +298,7 @@ Partial Friend Module modJoystick
     Friend JoystickProfileName As String
 
     ''' <summary>Η αντιστοιχία πλήκτρων (και η ονομασία τους).</summary>
-    Friend MappingList As Collections.ObjectModel.Collection(Of JoyButtonMappingItem) = New Collections.ObjectModel.Collection(Of JoyButtonMappingItem)
+    Friend MappingList As Collections.ObjectModel.Collection(Of JoyButtonMappingItem) = New Collections.ObjectModel.Collection(Of JoyButtonMappingItem)(ProgramActions())
 #End Region
 
 
@@ -310,8 +310,7 @@ Partial Friend Module modJoystick
     ''' <param name="ProfilePath">Το αρχείο περιέχει όλα τα πλήκτρα αντιστοιχίας και το όνομα του προφίλ (στην 1η γραμμή). Εάν δεν δοθεί όρισμα, το προεγκατεστημένο προφίλ θα φορτώσει.</param>
     Public Sub LoadProfile(Optional ByVal ProfilePath As String = "")
 
-        ' The built-in profile path returns here, so ProfileLoadedOnce and
-        ' ProfileOptionsChanged are not set on this path.
+        ' The built-in profile path returns here, so ProfileLoadedOnce is not set on this path.
         If ProfilePath = "" Then
             'Load default program-installed profile
             ApplyBuiltInJoyProfile()

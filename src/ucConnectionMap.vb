@@ -105,7 +105,7 @@ Public Class ucConnectionMap
         Select Case m_ConnectionMode
 
             'Point to Point
-            Case dlgConnect.ConnectionModes.Direct
+            Case dlgConnect.ConnectionModes.PCToQuad
 
                 'Set the initial position for the PC picture
                 picPC.Location = New Point(PC_LEFT_ON_QUAD_MODE, PC_TOP)
@@ -158,7 +158,7 @@ Public Class ucConnectionMap
                 picPort2.Visible = False
 
                 'Point to Multipoint
-            Case dlgConnect.ConnectionModes.DirectMultiPoint
+            Case dlgConnect.ConnectionModes.VirtualPorts
 
                 'Set the initial position for the PC picture
                 picPC.Location = New Point((Me.Width - PC_WIDTH) / 2, PC_TOP)
@@ -216,7 +216,7 @@ Public Class ucConnectionMap
                 picPort2.Visible = True
 
                 'User defined
-            Case dlgConnect.ConnectionModes.UserDefined
+            Case dlgConnect.ConnectionModes.TwoXBees
 
                 'Set the initial position for the PC picture
                 picPC.Location = New Point((Me.Width - PC_WIDTH) / 2, PC_TOP)

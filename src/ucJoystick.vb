@@ -186,9 +186,34 @@ Partial Public Class ucJoystick
 
     End Sub
 
+    Private Sub ucJoystick_Resize(sender As Object, e As System.EventArgs)
+        ' The dial is centred in the client area, and the ball keeps its pitch and roll.
+        DialStart = New Point(CInt((Me.ClientSize.Width - DialSize) / 2), CInt((Me.ClientSize.Height - DialSize) / 2))
+        GaugePath.Reset()
+        GaugePath.AddEllipse(CSng(DialStart.X), CSng(DialStart.Y), CSng(DialSize), CSng(DialSize))
+        ptGFXCoordinates = Normalized2CanvasCoordinates(_Pitch, _Roll)
+        Me.Invalidate()
+    End Sub
+
 #End Region
 
 #Region "Methods"
+
+    Private Sub ChangeCoordinates(X As Integer, Y As Integer, FromCode As Boolean)
+        ' A point outside the dial is pulled back onto its edge, so pitch and roll stay within
+        ' ±100. Only moves that did not come from code raise JoystickChanged.
+        Dim dx As Double = X - (DialStart.X + DialSize / 2)
+        Dim dy As Double = Y - (DialStart.Y + DialSize / 2)
+        Dim Distance As Double = Math.Sqrt(dx * dx + dy * dy)
+        If Distance > DialSize / 2 Then
+            dx = dx * DialSize / 2 / Distance
+            dy = dy * DialSize / 2 / Distance
+        End If
+        ptGFXCoordinates = New Point(CInt(DialStart.X + DialSize / 2 + dx), CInt(DialStart.Y + DialSize / 2 + dy))
+        Canvas2NormalizedCoordinates()
+        Me.Invalidate()
+        If Not FromCode Then RaiseEvent JoystickChanged(_Pitch, _Roll)
+    End Sub
 
     Private Sub Canvas2NormalizedCoordinates()
 

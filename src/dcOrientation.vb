@@ -1,0 +1,3 @@
+Public Class dcOrientation
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+End Class

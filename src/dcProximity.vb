@@ -1,0 +1,3 @@
+Public Class dcProximity
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+End Class

@@ -1,0 +1,137 @@
+Imports System.Diagnostics
+
+Public Class ConnectionTests
+    Inherits ProgramTest
+
+    <Fact>
+    Public Sub CentreListsPortsAndRemembersItsSettings()
+        UI(Sub() Main.mnuConnQuad.PerformClick())
+        Dim dlg As dlgConnect = Centre()
+        UI(Sub()
+               Assert.True(dlg.Visible)
+               Assert.Contains("/dev/ttyS92", dlg.cmbPrimaryCOM.Items.Cast(Of String))
+               dlg.cmbMode.SelectedIndex = dlgConnect.ConnectionModes.TwoXBees
+               dlg.nudPing.Value = 2000
+               Assert.Equal(2000, Main.timPing.Interval)
+               dlg.chkTopMost.Checked = True
+               Assert.True(dlg.TopMost)
+               dlg.chkTopMost.Checked = False
+               dlg.btnClose.PerformClick()
+               Assert.False(dlg.Visible)
+               Assert.Equal(2, Global.QuadCP.My.Settings.ConnModeIndex)
+               Assert.Equal(2000, Global.QuadCP.My.Settings.PingInterval)
+               dlg.cmbMode.SelectedIndex = dlgConnect.ConnectionModes.PCToQuad
+               dlg.btnClose.PerformClick()
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TransmitterConnectsAndDisconnects()
+        ConnectPorts(dlgConnect.ConnectionModes.PCToQuad, "/dev/ttyS92")
+        Dim dlg As dlgConnect = Centre()
+        UI(Sub()
+               Assert.True(smPrimary.SerialConnected)
+               Assert.Equal(Color.Green, dlg.ucCM1.ln11.BorderColor)
+               Assert.Equal("Συνδέθηκε", Main.mnuConnTransmitter.Text)
+               Assert.True(dlg.btnCouple.Enabled)
+               dlg.btnConnect.PerformClick()
+               Assert.False(smPrimary.SerialConnected)
+               Assert.Equal(Color.Black, dlg.ucCM1.ln11.BorderColor)
+               Assert.Equal("Απουσιάζει", Main.mnuConnTransmitter.Text)
+               Assert.EndsWith("Ο πομπός αποσυνδέθηκε.", dlg.rtbStatus.Text.TrimEnd())
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConnectRefusesNoPortBadBaudAndAPortThatWillNotOpen()
+        Dim dlg As dlgConnect = Centre()
+        UI(Sub()
+               dlg.cmbMode.SelectedIndex = dlgConnect.ConnectionModes.PCToQuad
+               dlg.cmbPrimaryCOM.SelectedIndex = -1
+           End Sub)
+        Assert.Equal("Παρακαλώ επιλέξτε μια Σειριακή Θύρα.", MessageOf(Sub() dlg.btnConnect.PerformClick()))
+
+        UI(Sub()
+               dlg.cmbPrimaryCOM.SelectedItem = "/dev/ttyS92"
+               dlg.cmbBaud.Text = "0"
+           End Sub)
+        Assert.Equal("Παρακαλώ εισάγετε ένα Baud Rate μεγαλύτερο του μηδενός.", MessageOf(Sub() dlg.btnConnect.PerformClick()))
+
+        UI(Sub()
+               dlg.cmbBaud.Text = "9600"
+               dlg.cmbPrimaryCOM.Items.Add("/dev/ttyS89")
+               dlg.cmbPrimaryCOM.SelectedItem = "/dev/ttyS89"
+               dlg.btnConnect.PerformClick()
+               Assert.False(smPrimary.SerialConnected)
+               Assert.Equal(Color.Red, dlg.ucCM1.ln11.BorderColor)
+               Assert.Contains("Αδυναμία σύνδεσης", dlg.rtbStatus.Text)
+               dlg.cmbPrimaryCOM.Items.Remove("/dev/ttyS89")
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CouplesAndDecouplesWithTheQuadcopter()
+        ConnectPorts(dlgConnect.ConnectionModes.PCToQuad, "/dev/ttyS92")
+        Couple()
+        UI(Sub()
+               Assert.Equal("Συνδέθηκε", Main.mnuConnQuad.Text)
+               Assert.False(Forms.dlgConnect.btnConnect.Enabled)
+               Assert.True(Main.timPing.Enabled)
+               Assert.Contains(Main.LogForm.LogStack, Function(i) i.DataType = LogItem.DataTypes.Incoming And i.Data = "H_SH")
+               Forms.dlgConnect.btnCouple.PerformClick()
+           End Sub)
+        WaitUntil(Function() QuadStatus = CoupleStates.Uncoupled)
+        UI(Sub()
+               Assert.Equal("Απουσιάζει", Main.mnuConnQuad.Text)
+               Assert.EndsWith("Απόζευξη επιτυχής.", Forms.dlgConnect.rtbStatus.Text.TrimEnd())
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PingGoesOutOnClickAndComesBack()
+        ConnectPorts(dlgConnect.ConnectionModes.PCToQuad, "/dev/ttyS92")
+        Couple()
+        UI(Sub()
+               Main.LogForm.tsmLogPings.Checked = True
+               Main.LogForm.LogStack.Clear()
+               Main.sslPINGOut.PerformClick()
+               Assert.Equal(Color.LimeGreen, Main.sslPINGOut.BackColor)
+           End Sub)
+        WaitUntil(Function() Main.LogForm.LogStack.Any(Function(i) i.DataType = LogItem.DataTypes.Incoming And i.Data = "PING"))
+        UI(Sub()
+               Assert.True(Main.LogForm.LogStack.Any(Function(i) i.DataType = LogItem.DataTypes.Outgoing And i.Data = "PING"))
+               Main.LogForm.tsmLogPings.Checked = False
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AVanishedPortResetsTheLinkAndSaysWhy()
+        Using Pair As Process = Process.Start("socat", "pty,raw,echo=0,link=/dev/ttyS94 pty,raw,echo=0,link=/dev/ttyS95")
+            Dim Deadline As Date = Date.Now.AddSeconds(5)
+            Do Until IO.File.Exists("/dev/ttyS95") Or Date.Now > Deadline
+                Threading.Thread.Sleep(20)
+            Loop
+            UI(Sub()
+                   Main.mnuWindowVQuad.PerformClick()
+                   Forms.dlgConnect.cmbPrimaryCOM.Items.AddRange({"/dev/ttyS94", "/dev/ttyS95"})
+                   Forms.dlgConnect.cmbVirtualCOM.Items.AddRange({"/dev/ttyS94", "/dev/ttyS95"})
+               End Sub)
+            ConnectPorts(dlgConnect.ConnectionModes.VirtualPorts, "/dev/ttyS94", "/dev/ttyS95")
+            Couple()
+            Pair.Kill()
+            Pair.WaitForExit()
+            UI(Sub() Main.sslPINGOut.PerformClick())
+            UI(Sub()
+                   Assert.Equal(CoupleStates.Uncoupled, QuadStatus)
+                   Assert.False(smPrimary.SerialConnected)
+                   Assert.Equal("Απουσιάζει", Main.mnuConnTransmitter.Text)
+                   Assert.Equal(Color.Red, Forms.dlgConnect.ucCM1.ln3.BorderColor)
+                   Assert.Contains("Σφάλμα Πρωτεύουσας Θύρας", Forms.dlgConnect.rtbStatus.Text)
+                   Forms.dlgConnect.cmbPrimaryCOM.Items.Remove("/dev/ttyS94")
+                   Forms.dlgConnect.cmbPrimaryCOM.Items.Remove("/dev/ttyS95")
+                   Forms.dlgConnect.cmbVirtualCOM.Items.Remove("/dev/ttyS94")
+                   Forms.dlgConnect.cmbVirtualCOM.Items.Remove("/dev/ttyS95")
+               End Sub)
+        End Using
+    End Sub
+End Class
