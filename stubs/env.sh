@@ -1,6 +1,6 @@
 #!/bin/bash
 # Stands in for the hardware around the program: the serial cable (socat pty pairs and a preload
-# library for the modem-line ioctls), the quadcopter (quad/) and a display (Xvfb). Usage:
+# library for the modem-line ioctls), the quadcopter (quad/) and a display (Xvfb, openbox). Usage:
 #   bash stubs/env.sh <command...>
 # /dev/ttyS90 <-> /dev/ttyS91: a pair for self-tests.  /dev/ttyS92 <-> /dev/ttyS93: the
 # stand-in quadcopter listens on ttyS93 (its log goes to $QUAD_LOG, default /tmp/quad.log).
@@ -52,6 +52,8 @@ if [ -z "$DISPLAY" ]; then
     Xvfb :$n -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 9>&- & PIDS+=($!)
     waitfor 10 test -e /tmp/.X11-unix/X$n
     export DISPLAY=:$n
+    # A window manager gives the windows their title bars, so dialogs can be closed and moved.
+    openbox >/dev/null 2>&1 9>&- & PIDS+=($!)
 fi
 
 export LD_PRELOAD=$SO MONO_IOMAP=all

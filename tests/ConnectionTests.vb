@@ -120,6 +120,8 @@ Public Class ConnectionTests
             Couple()
             Pair.Kill()
             Pair.WaitForExit()
+            IO.File.Delete("/dev/ttyS94")
+            IO.File.Delete("/dev/ttyS95")
             UI(Sub() Main.sslPINGOut.PerformClick())
             UI(Sub()
                    Assert.Equal(CoupleStates.Uncoupled, QuadStatus)
