@@ -191,7 +191,6 @@ Partial Class dlgConnect
         '
         Me.cmbMode.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbMode.FormattingEnabled = True
-        Me.cmbMode.ItemHeight = 13
         Me.cmbMode.Items.AddRange(New Object() {"Σύνδεση με Quadcopter", "Self-Test: με Εικονικές Θύρες", "Self-Test: με 2 XBee"})
         Me.cmbMode.Location = New System.Drawing.Point(81, 9)
         Me.cmbMode.Name = "cmbMode"

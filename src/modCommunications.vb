@@ -158,7 +158,7 @@ Module modCommunications
                     End Try
 
                 Case PROTOCOL_HEADER_BAD
-                    ' BAD is always logged as an Error, regardless of the log filter menu items.
+                    ' BAD is always logged as a BadTransmission, regardless of the log filter menu items.
                     ' If there is no second field, the outer Catch drops it.
                     frmMDI.LogForm.InsertToLog(New LogItem(LogItem.DataTypes.BadTransmission, ParsedInput(1), Date.Now.ToString(TIMESTAMP_FORMAT_STRING)))
 

@@ -4,11 +4,14 @@ Public Class ConnectionTests
     Inherits ProgramTest
 
     <Fact>
-    Public Sub CentreListsPortsAndRemembersItsSettings()
-        UI(Sub() Main.mnuConnQuad.PerformClick())
-        Dim dlg As dlgConnect = Centre()
+    Public Sub StatusMenusOpenTheCentreThatListsPortsAndRemembersItsSettings()
+        Dim dlg As dlgConnect = UI(Function() Forms.dlgConnect)
         UI(Sub()
-               Assert.True(dlg.Visible)
+               For Each Item As ToolStripItem In {Main.mnuConnTransmitter, Main.mnuConnQuad}
+                   dlg.Hide()
+                   Item.PerformClick()
+                   Assert.True(dlg.Visible)
+               Next
                Assert.Contains("/dev/ttyS92", dlg.cmbPrimaryCOM.Items.Cast(Of String))
                dlg.cmbMode.SelectedIndex = dlgConnect.ConnectionModes.TwoXBees
                dlg.nudPing.Value = 2000
@@ -23,6 +26,20 @@ Public Class ConnectionTests
                dlg.cmbMode.SelectedIndex = dlgConnect.ConnectionModes.PCToQuad
                dlg.btnClose.PerformClick()
            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CentreShowsAtStartUpOnlyWhenItsBoxIsChecked()
+        Dim dlg As dlgConnect = UI(Function() Forms.dlgConnect)
+        For Each AtStartUp As Boolean In {False, True}
+            UI(Sub()
+                   dlg.chkConnectionCentreAtStartup.Checked = AtStartUp
+                   dlg.btnClose.PerformClick()
+                   ' As the main window does when it is first shown.
+                   GetType(Form).GetMethod("OnShown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {EventArgs.Empty})
+                   Assert.Equal(AtStartUp, dlg.Visible)
+               End Sub)
+        Next
     End Sub
 
     <Fact>

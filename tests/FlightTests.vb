@@ -70,10 +70,15 @@ Public Class FlightTests
         Thread.Sleep(1200)
         UI(Sub() Main.VJoyForm.nudThrottle.Value = 80)
         WaitUntil(Function() Charts(80))
+        Thread.Sleep(1200)
+        UI(Sub() Main.VJoyForm.nudThrottle.Value = 70)
+        WaitUntil(Function() Charts(70))
         UI(Sub()
                Dim Samples As GraphLib.DataSource = Main.MotorForm.gp3.Sources(0)
                Assert.Equal(0, Samples.Samples(0).x)
-               Assert.InRange(Samples.Samples.First(Function(p) p.y = 60).x, 1000, 5000)
+               ' Each insertion ages the older samples by the time since the one before it.
+               Assert.InRange(Samples.Samples.First(Function(p) p.y = 80).x, 1000, 2200)
+               Assert.InRange(Samples.Samples.First(Function(p) p.y = 60).x, 2200, 5000)
            End Sub)
     End Sub
 

@@ -5,7 +5,6 @@ Public Class TestCentreTests
     Public Sub RpmTestWritesTheQuadsDataToTheChosenFile()
         Dim Path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString & ".txt")
         Dim Tests As dcTests = UI(Function() Main.TestsForm)
-        UI(Sub() Tests.ApplyEnvironment(True))
         Assert.Equal("Παρακαλώ επιλέξτε αρχείο προορισμού.", MessageOf(Sub() Click(Tests.lblStartStop)))
 
         ConnectPorts(dlgConnect.ConnectionModes.PCToQuad, "/dev/ttyS92")
@@ -13,7 +12,6 @@ Public Class TestCentreTests
                ' As the file dialog of the link does.
                Tests.llFilePath.Tag = Path
                Tests.llFilePath.Text = IO.Path.GetFileName(Path)
-               Tests.cmbTestTypes.SelectedIndex = 0
                Click(Tests.lblStartStop)
                Assert.True(Tests.lblCount.Visible)
            End Sub)
