@@ -234,7 +234,6 @@ Public Class dcJoystick
         ' Throttle goes to 0 here, unlike the pad reset, which sets 50.
         tbThrottle.Value = 0
         nudThrottle.Value = 0
-        MsgBox(AForge.Controls.Joystick.GetAvailableDevices.Count)
 
     End Sub
 
@@ -255,6 +254,8 @@ Public Class dcJoystick
                 Me.btnReset.Enabled = True
                 Me.tbYaw.Enabled = True
                 Me.tbThrottle.Enabled = True
+                ' Handles already binds the wheel; unbinding first keeps it bound once.
+                RemoveHandler ucJ.MouseWheel, AddressOf ucJ_MouseWheel
                 AddHandler ucJ.MouseWheel, AddressOf ucJ_MouseWheel
             Case ucJoystick.JoystickModes.JoystickDriven
                 Me.nudPitch.Enabled = False

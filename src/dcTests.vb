@@ -75,6 +75,8 @@ Public Class dcTests
             lblStartStop.Image = My.Resources.RUN2
             TestInProgress = False
         Else
+            ' The logger goes on with the next item after an error, so each one is shown here.
+            MsgBox(Report, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
         End If
     End Sub
 

@@ -79,9 +79,10 @@ Public Class dlgConnect
     End Sub
 
     Private Sub dlgConnect_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Cancelling the close and hiding instead keeps this instance alive, so the port choices,
-        ' status log and couple state survive until the dialog is shown again.
-        e.Cancel = True 'Να μην "πεθάνει" η φόρμα αλλά απλώς να γίνει Unload
+        ' Cancelling the user's close and hiding instead keeps this instance alive, so the port
+        ' choices, status log and couple state survive until the dialog is shown again. A close by
+        ' the application or by Windows is let through.
+        e.Cancel = (e.CloseReason = CloseReason.UserClosing) 'Να μην "πεθάνει" η φόρμα αλλά απλώς να γίνει Unload
         btnClose_Click(Nothing, Nothing)
     End Sub
 #End Region

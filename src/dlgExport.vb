@@ -21,7 +21,7 @@ Public Class dlgExport
         If FileIO.FileSystem.FileExists(txtPath.Text) Then
             ' SFD1 has OverwritePrompt off, so this is the only overwrite confirmation.
             ' DefaultButton2 makes No the Enter choice.
-            If MsgBox("Το επιλεγμένο αρχείο υπάρχει ήδη. Θέλετε να το αντικαταστήσετε;", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question + MsgBoxStyle.Critical, Me.Text) = MsgBoxResult.No Then Exit Sub
+            If MsgBox("Το επιλεγμένο αρχείο υπάρχει ήδη. Θέλετε να το αντικαταστήσετε;", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question, Me.Text) = MsgBoxResult.No Then Exit Sub
         End If
 
         ' Ενεργοποίηση του Progress Bar.
@@ -69,7 +69,8 @@ Public Class dlgExport
     Private Sub BW_DoWork(ByVal sender As Object, ByVal e As ComponentModel.DoWorkEventArgs) Handles bw.DoWork
         Dim worker As ComponentModel.BackgroundWorker = CType(sender, ComponentModel.BackgroundWorker)
         Dim writeLogToFile As WriteToFileThread = CType(e.Argument, WriteToFileThread)
-        writeLogToFile.WriteText(txtPath.Text, VisibleLogRecords, worker, e)
+        ' The path is read on the UI thread, which owns the text box.
+        writeLogToFile.WriteText(CStr(Me.Invoke(New Func(Of String)(Function() txtPath.Text))), VisibleLogRecords, worker, e)
     End Sub
 
     Private Sub BW_ProgressChanged(ByVal sender As System.Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bw.ProgressChanged
@@ -82,6 +83,7 @@ Public Class dlgExport
         chkTimestamps.Enabled = True
         btnExport.Visible = True
         btnClose.Enabled = True
+        If e.Error IsNot Nothing Then MsgBox("Αδυναμία εξαγωγής: " & e.Error.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
     End Sub
 End Class
 

@@ -8,8 +8,12 @@ Public Class dlgOptions
     Dim ProfileFilepaths As New Collections.ObjectModel.Collection(Of String)
 
     Private Sub dlgOptions_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' The live display handlers are unhooked so joystick callbacks stop reaching this form.
+        ' The live display handlers and a capture in progress are unhooked so joystick callbacks
+        ' stop reaching this form.
         DeactivateJoyDataDisplay()
+        JoyMgr.ButtonCombinationChangedHandler = CType([Delegate].Remove(JoyMgr.ButtonCombinationChangedHandler, MonitorButtonCombinationMethod), JoystickManager.ButtonCombinationChangedDelegate)
+        BtnComboCurrentlyEditing = False
+        lblJoyButtons.BackColor = Color.FromArgb(255, 224, 192)
     End Sub
 
     'Φορτώνει την έκδοση της φόρμας που σχετίζεται με το αν έχει επιλεχθεί Joy ή όχι. Καλείται ξανά αν αλλάξουν τα 
@@ -118,7 +122,8 @@ Public Class dlgOptions
             LastBtnComboDuringEditing = Nothing
             ListViewItemBeingEdited = lvButtonCombos.SelectedItems(0)
             'Προσθέτει το Monitor στο τέλος της αλυσίδας του Handler, έτσι ώστε να καταγράφονται σωστά όλες οι αλλαγές
-            JoyMgr.ButtonCombinationChangedHandler = CType([Delegate].Combine(JoyMgr.ButtonCombinationChangedHandler, MonitorButtonCombinationMethod), JoystickManager.ButtonCombinationChangedDelegate)
+            ' A capture already running is moved to this item, so the Monitor is in the chain once.
+            JoyMgr.ButtonCombinationChangedHandler = CType([Delegate].Combine([Delegate].Remove(JoyMgr.ButtonCombinationChangedHandler, MonitorButtonCombinationMethod), MonitorButtonCombinationMethod), JoystickManager.ButtonCombinationChangedDelegate)
         End If
     End Sub
 
@@ -163,6 +168,8 @@ Public Class dlgOptions
                 For i As Integer = 0 To MappingList.Count - 1
                     ' Actions are matched by their list text. Only the first match is updated.
                     If MappingList(i).ActionName = ListViewItemBeingEdited.Text Then
+                        ' The old combination no longer triggers this action.
+                        If JoyMgr.RegisteredCombos.ContainsKey(MappingList(i).ButtonCombination) AndAlso JoyMgr.RegisteredCombos(MappingList(i).ButtonCombination).Equals(MappingList(i).LinkedMethod) Then JoyMgr.RegisteredCombos.Remove(MappingList(i).ButtonCombination)
                         MappingList(i).ButtonCombination = LastBtnComboDuringEditing
                         ListViewItemBeingEdited.SubItems(1).Text = ButtonCombination2String(LastBtnComboDuringEditing, False, JoyMgr.Info.Buttons)
                         'Καταχωρεί το νέο συνδυασμό ή αντικαθιστά την υπάρχουσα καταχώρησή του

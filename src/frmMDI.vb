@@ -438,7 +438,7 @@ Public Class frmMDI
     Public Sub TestProcedure2(ParamArray args() As Object)
 
         If InvokeRequired = True Then
-            Me.Invoke(New Action(Of ParamArrayAttribute)(AddressOf TestProcedure2), args(0))
+            Me.Invoke(New Action(Of Object)(AddressOf TestProcedure2), args(0))
         Else
             Me.Text = "TestProc2: " & args(0).ToString
         End If

@@ -367,7 +367,8 @@ Partial Friend Module modJoystick
                             MappingList(i).ButtonCombination = btnButtonCombination
                             ' When two actions share a combination, the one loaded first owns
                             ' the registered combo, although both MappingList items record it.
-                            If Not JoyMgr.RegisteredCombos.ContainsKey(btnButtonCombination) Then
+                            ' An action with no buttons ("---") is not registered.
+                            If btnButtonCombination <> 0 AndAlso Not JoyMgr.RegisteredCombos.ContainsKey(btnButtonCombination) Then
                                 JoyMgr.RegisteredCombos.Add(btnButtonCombination, MappingList(i).LinkedMethod)
                             End If
                         End If

@@ -397,6 +397,9 @@ Public Class ucConnectionMap
                 picWaves2.Visible = False
 
             Case WirelessConnectionStatuses.Failure
+                picLoader.Visible = False
+                picWaves1.Visible = False
+                picWaves2.Visible = False
 
             Case WirelessConnectionStatuses.Working
                 picLoader.Visible = True

@@ -76,6 +76,7 @@ Partial Public Class ucJoystick
             ' brush and colours keep their initial values.
             If _JoystickMode = value Then Exit Property
 
+            BallBrush.Dispose()
             Select Case value
                 Case JoystickModes.VirtualJoystick
                     BallBrush = New SolidBrush(Color.Orange)
@@ -155,7 +156,7 @@ Partial Public Class ucJoystick
 
         'disegna la pallina
         G.FillEllipse(BallBrush, ptGFXCoordinates.X - BALL_MIDDLE, ptGFXCoordinates.Y - BALL_MIDDLE, BALL_SIZE, BALL_SIZE)
-        G.DrawEllipse(New Pen(Brushes.Black, 1), ptGFXCoordinates.X - BALL_MIDDLE, ptGFXCoordinates.Y - BALL_MIDDLE, BALL_SIZE, BALL_SIZE)
+        G.DrawEllipse(Pens.Black, ptGFXCoordinates.X - BALL_MIDDLE, ptGFXCoordinates.Y - BALL_MIDDLE, BALL_SIZE, BALL_SIZE)
 
         G.DrawPath(Pens.Black, GaugePath)
 
@@ -183,6 +184,10 @@ Partial Public Class ucJoystick
         G.DrawLine(PensaLad, ptGFXCoordinates, New Point(ptGFXCoordinates.X, DialStart.Y + DialSize / 2))
 
         G.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+
+        PensaLad.Dispose()
+        cap.Dispose()
+        customPath.Dispose()
 
     End Sub
 

@@ -25,6 +25,11 @@ Public Class ConnectionTests
                Assert.Equal(2000, Global.QuadCP.My.Settings.PingInterval)
                dlg.cmbMode.SelectedIndex = dlgConnect.ConnectionModes.PCToQuad
                dlg.btnClose.PerformClick()
+
+               ' Closing the user's way only hides the centre; a shutdown is not held up.
+               Dim Shutdown As New FormClosingEventArgs(CloseReason.WindowsShutDown, False)
+               GetType(Form).GetMethod("OnFormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dlg, {Shutdown})
+               Assert.False(Shutdown.Cancel)
            End Sub)
     End Sub
 
@@ -101,6 +106,13 @@ Public Class ConnectionTests
         UI(Sub()
                Assert.Equal("Απουσιάζει", Main.mnuConnQuad.Text)
                Assert.EndsWith("Απόζευξη επιτυχής.", Forms.dlgConnect.rtbStatus.Text.TrimEnd())
+               ' Only a link at work shows the loader.
+               With Forms.dlgConnect.ucCM1
+                   .SetWirelessStatus(ucConnectionMap.WirelessConnectionStatuses.Working)
+                   Assert.True(.picLoader.Visible)
+                   .SetWirelessStatus(ucConnectionMap.WirelessConnectionStatuses.Failure)
+                   Assert.False(.picLoader.Visible)
+               End With
            End Sub)
     End Sub
 

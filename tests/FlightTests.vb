@@ -104,6 +104,14 @@ Public Class FlightTests
                    .nudPitch.Value = 100
                    .nudRoll.Value = 100
                    Assert.InRange(.ucJ.Pitch ^ 2 + .ucJ.Roll ^ 2, 99 ^ 2, 101 ^ 2)
+
+                   ' One wheel notch moves the snapped axis by one step, however often the mode is set.
+                   .ApplyEnvironment(ucJoystick.JoystickModes.VirtualJoystick)
+                   .chkSnapThrot.Checked = True
+                   .nudThrottle.Value = 50
+                   GetType(Control).GetMethod("OnMouseWheel", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(.ucJ, {New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120)})
+                   Assert.Equal(54D, .nudThrottle.Value)
+                   .chkSnapThrot.Checked = False
                End With
            End Sub)
     End Sub
@@ -114,7 +122,8 @@ Public Class FlightTests
                Main.VJoyForm.nudPitch.Value = 20
                Main.VJoyForm.nudThrottle.Value = 70
            End Sub)
-        MessageOf(Sub() Main.mnuRemoteReset.PerformClick())
+        ' The reset asks nothing of the user.
+        Assert.True(Main.BeginInvoke(Sub() Main.mnuRemoteReset.PerformClick()).AsyncWaitHandle.WaitOne(5000))
         UI(Sub()
                Assert.Equal(0, Main.VJoyForm.ucJ.Pitch)
                Assert.Equal(0D, Main.VJoyForm.nudThrottle.Value)

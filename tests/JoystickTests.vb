@@ -67,29 +67,55 @@ Public Class JoystickTests
                           Options = Application.OpenForms.OfType(Of dlgOptions).FirstOrDefault()
                           Return Options IsNot Nothing AndAlso Options.Visible
                       End Function)
+            ' As a double click on an action does: its combination is captured next.
+            Dim Capture As Action(Of Integer) = Sub(Index)
+                                                    Options.lvButtonCombos.SelectedItems.Clear()
+                                                    Options.lvButtonCombos.Items(Index).Selected = True
+                                                    GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Options.lvButtonCombos, {New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)})
+                                                End Sub
             UI(Sub()
                    Options.cmbProfiles.SelectedItem = "Δοκιμή"
                    Assert.Equal("Yaw", Options.cmbAxR.Text)
                    Assert.Equal({"Παρακολούθηση πακέτων ελέγχου", "Σύζευξη / Απόζευξη"}, Options.lvButtonCombos.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
                    Options.cmbAxU.SelectedItem = "Yaw"
                    Assert.Equal("---", Options.cmbAxR.Text)
-                   Options.lvButtonCombos.Items(0).Selected = True
-                   GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Options.lvButtonCombos, {New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)})
+                   ' A second double click moves the capture to the other action.
+                   Capture(1)
+                   Capture(0)
                    Assert.Equal("(?)", Options.lblJoyButtons.Text)
                End Sub)
             Device("0;0.3;0;0;0;0", "2+4")
             WaitUntil(Function() Options.lblAxY.Text = "Y Άξονας: 30:")
             Device("0;0.3;0;0;0;0", "")
             WaitUntil(Function() Options.lvButtonCombos.Items(0).SubItems(1).Text = "2 + 4")
+            ' The old combination no longer triggers the action, and the capture has ended.
+            Assert.False(JoyMgr.RegisteredCombos.ContainsKey(Joystick.Buttons.Button3))
+            Device("0;0.3;0;0;0;0", "1")
+            Threading.Thread.Sleep(200)
+            Device("0;0.3;0;0;0;0", "")
+            Threading.Thread.Sleep(300)
             UI(Sub()
+                   Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) f.GetType.Name = "MessageBoxForm")
+                   Assert.Equal("1 + 2", Options.lvButtonCombos.Items(1).SubItems(1).Text)
                    Options.btnSave.PerformClick()
                    Options.cmbProfiles.SelectedIndex = Options.cmbProfiles.Items.Count - 2
                    Assert.Equal(STR_EMBEDDED_PROFILE, JoystickProfileName)
+                   ' Closed while a capture runs.
+                   Capture(1)
                    Options.Close()
                End Sub)
             Main.EndInvoke(Dialog)
+            Device("0;0;0;0;0;0", "1+3")
+            Threading.Thread.Sleep(200)
+            Device("0;0;0;0;0;0", "")
+            Threading.Thread.Sleep(300)
+            Assert.Equal(Joystick.Buttons.Button1 Or Joystick.Buttons.Button2, MappingList(1).ButtonCombination)
+            Assert.True(JoyMgr.Active)
 
+            ' An action with no buttons is not triggered by releasing them all.
+            IO.File.AppendAllText(Profile, "COUPLE=---" & vbNewLine)
             UI(Sub() LoadProfile(Profile))
+            Assert.False(JoyMgr.RegisteredCombos.ContainsKey(0))
             Assert.Equal("Δοκιμή", JoystickProfileName)
             Assert.Equal("Yaw", JoyMgr.UAxisTag)
             Assert.Equal("---", JoyMgr.RAxisTag)

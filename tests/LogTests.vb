@@ -73,6 +73,9 @@ Public Class LogTests
             WaitUntil(Function() Forms.dlgExport.btnExport.Visible And IO.File.Exists(Path))
             Assert.Equal(If(Times, "H_SH (9:00:01),PING (9:00:02),hello (9:00:03)", "H_SH,PING,hello"), IO.File.ReadAllText(Path))
         Next
+        ' A file that cannot be written is reported.
+        UI(Sub() Forms.dlgExport.txtPath.Text = "/proc/quadcp/log.csv")
+        Assert.StartsWith("Αδυναμία εξαγωγής", MessageOf(Sub() Forms.dlgExport.btnExport.PerformClick()))
         UI(Sub() Forms.dlgExport.btnClose.PerformClick())
         Main.EndInvoke(Dialog)
         IO.File.Delete(Path)

@@ -15,6 +15,7 @@ Public Class TestCentreTests
                Click(Tests.lblStartStop)
                Assert.True(Tests.lblCount.Visible)
            End Sub)
+        Dim Running As Image = UI(Function() Tests.lblStartStop.Image)
         WaitUntil(Function() CInt(Tests.lblCount.Text) >= 3)
         UI(Sub() Click(Tests.lblStartStop))
         WaitUntil(Function()
@@ -30,5 +31,11 @@ Public Class TestCentreTests
         Assert.True(Values.Length >= 3)
         Assert.All(Values, Sub(v) Assert.True(Integer.TryParse(v, Nothing)))
         IO.File.Delete(Path)
+
+        ' A file that cannot be opened is reported.
+        WaitUntil(Function() Tests.lblStartStop.Image IsNot Running)
+        UI(Sub() Tests.llFilePath.Tag = "/proc/quadcp/rpm.txt")
+        Assert.Contains("/proc/quadcp/rpm.txt", MessageOf(Sub() Click(Tests.lblStartStop)))
+        UI(Sub() Click(Tests.lblStartStop))
     End Sub
 End Class

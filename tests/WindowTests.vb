@@ -13,6 +13,12 @@ Public Class WindowTests
                Assert.True(Main.PRYTForm.Pane.Top > Main.LogForm.Pane.Top)
                Assert.Equal(DockState.Document, Main.VJoyForm.DockState)
            End Sub)
+
+        ' The title can be set from another thread.
+        Dim Title As String = UI(Function() Main.Text)
+        Main.TestProcedure2(7)
+        Assert.Equal("TestProc2: 7", UI(Function() Main.Text))
+        UI(Sub() Main.Text = Title)
     End Sub
 
     <Fact>
