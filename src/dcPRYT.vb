@@ -3,7 +3,7 @@ Option Explicit On
 Option Infer Off
 
 Public Class dcPRYT
-    Private Const ABSOLUTΕ_MARGIN As Integer = 0
+    Private Const ABSOLUTE_MARGIN As Integer = 0
 
     ''' <summary>
     ''' Το τελευταίο περιοχή που βρισκόταν το παράθυρο

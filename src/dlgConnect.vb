@@ -420,7 +420,7 @@ Public Class dlgConnect
     ''' <param name="sender">Αγνοείται</param>
     ''' <param name="e">Αγνοείται</param>
     ''' <remarks></remarks>
-    Private Sub cmbAuxCOM_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVirtualCOM.SelectedIndexChanged
+    Private Sub cmbVirtualCOM_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVirtualCOM.SelectedIndexChanged
         ' Same rule as the primary handler, in the other direction.
         If cmbPrimaryCOM.SelectedIndex = cmbVirtualCOM.SelectedIndex Then cmbPrimaryCOM.SelectedItem = Nothing
     End Sub

@@ -6,7 +6,7 @@ Public Class frmMDI
     Friend PRYTForm As New dcPRYT
     Friend MotorForm As New dcMotors
     Friend OrientationForm As New dcOrientation
-    Friend ProximitynForm As New dcProximity
+    Friend ProximityForm As New dcProximity
     Friend CSVForm As New dlgExport
     Private OptionsForm As New dlgOptions
     Friend TestsForm As New dcTests

@@ -7,7 +7,7 @@ Public Class JoystickManager
 
 #Region "Events"
     ''' <summary>Συμβαίνει κάθε φορά που το Επιλεγμένο joystick αποσυνδέεται</summary>
-    Public Event DisconnetionError()
+    Public Event DisconnectionError()
 #End Region
 
 #Region "Member variables and types"
@@ -179,9 +179,9 @@ Public Class JoystickManager
             End If
         Catch ex As Exception
             ' Polling is disabled before raising the event, so Active reads False inside the
-            ' DisconnetionError handler and no further polls run until it is set True again.
+            ' DisconnectionError handler and no further polls run until it is set True again.
             timPoller.Enabled = False
-            RaiseEvent DisconnetionError()
+            RaiseEvent DisconnectionError()
         End Try
 
     End Sub

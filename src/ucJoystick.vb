@@ -174,18 +174,18 @@ Partial Public Class ucJoystick
         End With
 
         cap = New System.Drawing.Drawing2D.CustomLineCap(Nothing, customPath)
-        Dim PensaLad = New Pen(Brushes.Blue, 1.5)
-        PensaLad.CustomEndCap = cap
-        PensaLad.DashStyle = System.Drawing.Drawing2D.DashStyle.DashDotDot
+        Dim GuidePen = New Pen(Brushes.Blue, 1.5)
+        GuidePen.CustomEndCap = cap
+        GuidePen.DashStyle = System.Drawing.Drawing2D.DashStyle.DashDotDot
 
         ' DialStart plus half of DialSize is the dial centre, so these lines run from the ball to
         ' the dial's horizontal and vertical centre lines.
-        G.DrawLine(PensaLad, ptGFXCoordinates, New Point(DialStart.X + DialSize / 2, ptGFXCoordinates.Y))
-        G.DrawLine(PensaLad, ptGFXCoordinates, New Point(ptGFXCoordinates.X, DialStart.Y + DialSize / 2))
+        G.DrawLine(GuidePen, ptGFXCoordinates, New Point(DialStart.X + DialSize / 2, ptGFXCoordinates.Y))
+        G.DrawLine(GuidePen, ptGFXCoordinates, New Point(ptGFXCoordinates.X, DialStart.Y + DialSize / 2))
 
         G.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 
-        PensaLad.Dispose()
+        GuidePen.Dispose()
         cap.Dispose()
         customPath.Dispose()
 
