@@ -100,14 +100,14 @@ Public Class dcLog
         Select Case rowObject.DataType
             Case LogItem.DataTypes.Incoming, LogItem.DataTypes.Outgoing
                 'ConnectionEvents
-                If rowObject.Data = "H_SH" Or rowObject.Data = "D_CP" Then
+                If rowObject.Data = PROTOCOL_HANDSHAKE Or rowObject.Data = PROTOCOL_DECOUPLE Then
                     If tsmShowConnEvents.Checked Then
                         Return True
                     Else
                         Return False
                     End If
 
-                ElseIf rowObject.Data = "PING" Then
+                ElseIf rowObject.Data = PROTOCOL_PING Then
                     If tsmShowPings.Checked Then
                         Return True
                     Else
@@ -161,7 +161,7 @@ Public Class dcLog
 
     Private Sub ucSerialText1_DataSent(Data As String) Handles ucSerialText1.DataSent
         ' Times look like 9:05:07, with no leading zero on the hour.
-        Me.InsertToLog(New LogItem(LogItem.DataTypes.Outgoing, Data, Date.Now.ToString("H:mm:ss")))
+        Me.InsertToLog(New LogItem(LogItem.DataTypes.Outgoing, Data, Date.Now.ToString(TIMESTAMP_FORMAT_STRING)))
     End Sub
 
     Private Sub dcLog_DoubleClick(sender As Object, e As EventArgs) Handles Me.DoubleClick

@@ -37,7 +37,7 @@ Public Class dcVirtualQuad
             ' Split always returns at least one element, so index 0 exists even when the input has
             ' no ";".
             Select Case sPckgId(0)
-                Case "H_SH"
+                Case PROTOCOL_HANDSHAKE
                     ' Index 0 is "Αυτόματο" (automatic). With zero delay the reply goes out at
                     ' once, because a timer interval of zero is never set. Manual mode sends
                     ' nothing here.
@@ -46,20 +46,20 @@ Public Class dcVirtualQuad
                     ElseIf cmbHMode.SelectedIndex = 0 Then
                         timHandshake.Enabled = True
                     End If
-                Case "D_CP"
+                Case PROTOCOL_DECOUPLE
                     If cmbDMode.SelectedIndex = 0 And nudDelay.Value = 0 Then
                         btnSendDecouple_Click(Nothing, Nothing)
                     ElseIf cmbDMode.SelectedIndex = 0 Then
                         timDecouple.Enabled = True
                     End If
-                Case "PING"
+                Case PROTOCOL_PING
                     If cmbPINGMode.SelectedIndex = 0 And nudDelay.Value = 0 Then
                         btnSendPING_Click(Nothing, Nothing)
                     ElseIf cmbPINGMode.SelectedIndex = 0 Then
                         timPING.Enabled = True
                     End If
                 ' Control packets are echoed back unchanged.
-                Case "PR", "Y", "T"
+                Case PROTOCOL_HEADER_PITCHROLL, PROTOCOL_HEADER_YAW, PROTOCOL_HEADER_THROTTLE
                     smVirtual.SerialSend(InputString)
                     lvLog.Items.Add(InputString, "OUT")
             End Select
@@ -105,8 +105,8 @@ Public Class dcVirtualQuad
     'Handshake
     Private Sub timHandshake_Tick(sender As System.Object, e As System.EventArgs) Handles timHandshake.Tick
 
-        smVirtual.SerialSend("H_SH")
-        lvLog.Items.Add("H_SH", "OUT")
+        smVirtual.SerialSend(PROTOCOL_HANDSHAKE)
+        lvLog.Items.Add(PROTOCOL_HANDSHAKE, "OUT")
         ' Disabling the timer makes it one-shot, so each request gets a single delayed reply.
         timHandshake.Enabled = False
 
@@ -114,39 +114,39 @@ Public Class dcVirtualQuad
 
     Private Sub btnSendHandshake_Click(sender As System.Object, e As System.EventArgs) Handles btnSendHandshake.Click
 
-        smVirtual.SerialSend("H_SH")
-        lvLog.Items.Add("H_SH", "OUT")
+        smVirtual.SerialSend(PROTOCOL_HANDSHAKE)
+        lvLog.Items.Add(PROTOCOL_HANDSHAKE, "OUT")
 
     End Sub
 
     'Αποσύνδεση
     Private Sub timDecouple_Tick(sender As System.Object, e As System.EventArgs) Handles timDecouple.Tick
 
-        smVirtual.SerialSend("D_CP")
-        lvLog.Items.Add("D_CP", "OUT")
+        smVirtual.SerialSend(PROTOCOL_DECOUPLE)
+        lvLog.Items.Add(PROTOCOL_DECOUPLE, "OUT")
         timDecouple.Enabled = False
 
     End Sub
 
     Private Sub btnSendDecouple_Click(sender As System.Object, e As System.EventArgs) Handles btnSendDecouple.Click
 
-        smVirtual.SerialSend("D_CP")
-        lvLog.Items.Add("D_CP", "OUT")
+        smVirtual.SerialSend(PROTOCOL_DECOUPLE)
+        lvLog.Items.Add(PROTOCOL_DECOUPLE, "OUT")
 
     End Sub
 
     Private Sub timPING_Tick(sender As System.Object, e As System.EventArgs) Handles timPING.Tick
 
-        smVirtual.SerialSend("PING")
-        lvLog.Items.Add("PING", "OUT")
+        smVirtual.SerialSend(PROTOCOL_PING)
+        lvLog.Items.Add(PROTOCOL_PING, "OUT")
         timPING.Enabled = False
 
     End Sub
 
     Private Sub btnSendPING_Click(sender As System.Object, e As System.EventArgs) Handles btnSendPING.Click
 
-        smVirtual.SerialSend("PING")
-        lvLog.Items.Add("PING", "OUT")
+        smVirtual.SerialSend(PROTOCOL_PING)
+        lvLog.Items.Add(PROTOCOL_PING, "OUT")
 
     End Sub
 

@@ -166,7 +166,7 @@ Public Class dlgConnect
                     strERR = smPrimary.SerialConnect(cmbPrimaryCOM.Text, CInt(cmbBaud.Text))
                     If strERR <> "" Then 'Αποτυχία σύνδεσης στην πρώτη θύρα
                         InsertNewStatus("Αδυναμία σύνδεσης: " & strERR, StatusTypes.Failure)
-                        If cmbMode.SelectedIndex = 1 Then 'Ελαφρώς διαφοροποιημένο flag για εικονική ζεύξη
+                        If cmbMode.SelectedIndex = ConnectionModes.VirtualPorts Then 'Ελαφρώς διαφοροποιημένο flag για εικονική ζεύξη
                             ucCM1.SetPortLoopStatus(ucConnectionMap.WiredConnectionStatuses.Failure)
                         Else
                             ucCM1.SetBranch1Status(ucConnectionMap.WiredConnectionStatuses.Failure)
@@ -177,7 +177,7 @@ Public Class dlgConnect
                     strERR1 = frmMDI.VQuadForm.smVirtual.SerialConnect(cmbVirtualCOM.Text, CInt(cmbBaud.Text)) 'Σύνδεση με το VQuad
                     If strERR1 <> "" Then 'Αποτυχία σύνδεσης στη δεύτερη θύρα
                         InsertNewStatus("Αδυναμία σύνδεσης: " & strERR1, StatusTypes.Failure)
-                        If cmbMode.SelectedIndex = 1 Then 'Ελαφρώς διαφοροποιημένο flag για εικονική ζεύξη
+                        If cmbMode.SelectedIndex = ConnectionModes.VirtualPorts Then 'Ελαφρώς διαφοροποιημένο flag για εικονική ζεύξη
                             ucCM1.SetPortLoopStatus(ucConnectionMap.WiredConnectionStatuses.Failure)
                         Else
                             ucCM1.SetBranch2Status(ucConnectionMap.WiredConnectionStatuses.Failure)
@@ -193,7 +193,7 @@ Public Class dlgConnect
                     'OK, ορισμένα θέματα συντονισμού:
                     PortConnected() 'Πρώτον να δειχτούν τα σύμβολα περί σύνδεσης στο PortControl και τα Status bars.
 
-                    If cmbMode.SelectedIndex = 1 Then
+                    If cmbMode.SelectedIndex = ConnectionModes.VirtualPorts Then
                         'Εικονική λειτουργία - Με VQuad
                         ucCM1.SetPortLoopStatus(ucConnectionMap.WiredConnectionStatuses.Active)
                         InsertNewStatus("Επιτυχής σύνδεση στο ζεύγος θυρών.", StatusTypes.Success)
@@ -209,7 +209,7 @@ Public Class dlgConnect
                     smPrimary.SerialDisconnect(False, "")
                     ' Both ports are closed together, even if only one of them was open.
                     frmMDI.VQuadForm.smVirtual.SerialDisconnect(False, "")
-                    If cmbMode.SelectedIndex = 1 Then
+                    If cmbMode.SelectedIndex = ConnectionModes.VirtualPorts Then
                         ucCM1.SetPortLoopStatus(ucConnectionMap.WiredConnectionStatuses.Inactive)
                         InsertNewStatus("Το ζεύγος θυρών αποσυνδέθηκε.", StatusTypes.Neutral)
                     Else
@@ -236,7 +236,7 @@ Public Class dlgConnect
         Select Case QuadStatus
             Case CoupleStates.Uncoupled 'Αποσύνδεση
                 'ΖEYΞH, αλλά δες πρώτα για την PrimaryPort
-                If cmbMode.SelectedIndex = 0 Then 'Σύνδεση με το Quadcopter
+                If cmbMode.SelectedIndex = ConnectionModes.PCToQuad Then 'Σύνδεση με το Quadcopter
                     If Not smPrimary.SerialConnected Then
                         MsgBox("Θα πρέπει να συνδεθείτε πρώτα απ τον πομπό και μετά με το Quadcopter.", MsgBoxStyle.Critical, CONN_CENTRE_NAME)
                         Exit Sub
@@ -244,11 +244,11 @@ Public Class dlgConnect
                 End If
                 QuadStatus = CoupleStates.Coupling
                 InsertNewStatus("Αναμονή για ανταπόκριση...", StatusTypes.InProgress)
-                smPrimary.SerialSend("H_SH")
+                smPrimary.SerialSend(PROTOCOL_HANDSHAKE)
                 ' The log gets the command only when connection-event logging is ticked. The time
                 ' uses a 24-hour clock with no leading hour zero, e.g. 9:05:07.
                 If frmMDI.LogForm.tsmLogConnEvents.Checked Then
-                    frmMDI.LogForm.InsertToLog(New LogItem(LogItem.DataTypes.Outgoing, "H_SH", Date.Now.ToString("H:mm:ss")))
+                    frmMDI.LogForm.InsertToLog(New LogItem(LogItem.DataTypes.Outgoing, PROTOCOL_HANDSHAKE, Date.Now.ToString(TIMESTAMP_FORMAT_STRING)))
                 End If
 
             Case CoupleStates.Coupling 'Σύζευξη - Χωπ, όχι, απλώς επιτρέπεται να υπάρχει ανταπόκριση...
@@ -258,9 +258,9 @@ Public Class dlgConnect
                 'ΑΠΟΖΕΥΞΗ
                 QuadStatus = CoupleStates.Uncoupling
                 InsertNewStatus("Γίνεται αίτημα απόζευξης...", StatusTypes.InProgress)
-                smPrimary.SerialSend("D_CP")
+                smPrimary.SerialSend(PROTOCOL_DECOUPLE)
                 If frmMDI.LogForm.tsmLogConnEvents.Checked Then
-                    frmMDI.LogForm.InsertToLog(New LogItem(LogItem.DataTypes.Outgoing, "D_CP", Date.Now.ToString("H:mm:ss")))
+                    frmMDI.LogForm.InsertToLog(New LogItem(LogItem.DataTypes.Outgoing, PROTOCOL_DECOUPLE, Date.Now.ToString(TIMESTAMP_FORMAT_STRING)))
                 End If
             Case CoupleStates.Uncoupling 'Απόζευξη - Δεν πρέπει να είναι αν είμαστε στο UC ...
                 QuadStatus = CoupleStates.Coupled 'Χωρίς εντολή σύζευξης

@@ -210,7 +210,7 @@ Public Class dlgOptions
         Next
         ' These two entries must stay last. Index Count-2 is the built-in profile and Count-1 is
         ' the new-profile entry, and the handlers rely on that.
-        cmbProfiles.Items.Add("<Ενσωματωμένο Προφίλ>")
+        cmbProfiles.Items.Add(STR_EMBEDDED_PROFILE)
         cmbProfiles.Items.Add("<Νέο Προφίλ>")
         Profiles = Nothing
     End Sub

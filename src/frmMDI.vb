@@ -346,8 +346,8 @@ Public Class frmMDI
 
         'Ping
         sslPINGOut.BackColor = Drawing.Color.LimeGreen
-        If LogForm.tsmLogPings.Checked = True Then LogForm.InsertToLog(New LogItem(LogItem.DataTypes.Outgoing, "PING", Date.Now.ToString("H:mm:ss")))
-        smPrimary.SerialSend("PING")
+        If LogForm.tsmLogPings.Checked = True Then LogForm.InsertToLog(New LogItem(LogItem.DataTypes.Outgoing, PROTOCOL_PING, Date.Now.ToString(TIMESTAMP_FORMAT_STRING)))
+        smPrimary.SerialSend(PROTOCOL_PING)
 
         'Start timer
         timPingOutOff.Enabled = True

@@ -47,9 +47,9 @@ Friend Module modUIManager 'Contains common procedures that adjust the UI accord
         Select Case m_QuadStatus
             Case CoupleStates.Coupled
                 With dlgConnect
-                    ' In mode index 1 the wireless status is left as is. The Uncoupled case
+                    ' In VirtualPorts mode the wireless status is left as is. The Uncoupled case
                     ' sets it to Inactive regardless of mode.
-                    If .cmbMode.SelectedIndex <> 1 Then
+                    If .cmbMode.SelectedIndex <> dlgConnect.ConnectionModes.VirtualPorts Then
                         .ucCM1.SetWirelessStatus(ucConnectionMap.WirelessConnectionStatuses.Active)
                     End If
                     .btnConnect.Enabled = False
@@ -84,7 +84,7 @@ Friend Module modUIManager 'Contains common procedures that adjust the UI accord
                 End With
             Case CoupleStates.Coupling
                 With dlgConnect
-                    If .cmbMode.SelectedIndex <> 1 Then
+                    If .cmbMode.SelectedIndex <> dlgConnect.ConnectionModes.VirtualPorts Then
                         .ucCM1.SetWirelessStatus(ucConnectionMap.WirelessConnectionStatuses.Working)
                     End If
                     .btnConnect.Enabled = False
@@ -99,7 +99,7 @@ Friend Module modUIManager 'Contains common procedures that adjust the UI accord
                 End With
             Case CoupleStates.Uncoupling
                 With dlgConnect
-                    If .cmbMode.SelectedIndex <> 1 Then
+                    If .cmbMode.SelectedIndex <> dlgConnect.ConnectionModes.VirtualPorts Then
                         .ucCM1.SetWirelessStatus(ucConnectionMap.WirelessConnectionStatuses.Working)
                     End If
                     .btnConnect.Enabled = False
@@ -146,19 +146,19 @@ Friend Module modUIManager 'Contains common procedures that adjust the UI accord
             ' Coupling state is reset first, so the coupling UI is back to Uncoupled before
             ' the port UI below is restored.
             QuadStatus = CoupleStates.Uncoupled
-            If dlgConnect.cmbMode.SelectedIndex <> 1 Then
+            If dlgConnect.cmbMode.SelectedIndex <> dlgConnect.ConnectionModes.VirtualPorts Then
                 ' A senderID other than "PRIM" or "SEC" updates no branch status.
                 If senderID = "PRIM" Then
                     dlgConnect.ucCM1.SetBranch1Status(ucConnectionMap.WiredConnectionStatuses.Failure)
-                    ' In mode index 2, a failure on one port also disconnects the other and
+                    ' In TwoXBees mode, a failure on one port also disconnects the other and
                     ' marks its branch Inactive.
-                    If dlgConnect.cmbMode.SelectedIndex = 2 Then
+                    If dlgConnect.cmbMode.SelectedIndex = dlgConnect.ConnectionModes.TwoXBees Then
                         frmMDI.VQuadForm.smVirtual.SerialDisconnect(False, "")
                         dlgConnect.ucCM1.SetBranch2Status(ucConnectionMap.WiredConnectionStatuses.Inactive)
                     End If
                 ElseIf senderID = "SEC" Then
                     dlgConnect.ucCM1.SetBranch2Status(ucConnectionMap.WiredConnectionStatuses.Failure)
-                    If dlgConnect.cmbMode.SelectedIndex = 2 Then
+                    If dlgConnect.cmbMode.SelectedIndex = dlgConnect.ConnectionModes.TwoXBees Then
                         modCommunications.smPrimary.SerialDisconnect(False, "")
                         dlgConnect.ucCM1.SetBranch1Status(ucConnectionMap.WiredConnectionStatuses.Inactive)
                     End If

@@ -107,7 +107,7 @@ Public Class ucSerialText
 
         ' The mask is cleared first, since the fixed command text would not fit the previous mask.
         mtMessage.Mask = ""
-        mtMessage.Text = "H_SH"
+        mtMessage.Text = PROTOCOL_HANDSHAKE
 
         mtMessage.Enabled = False
 
@@ -121,7 +121,7 @@ Public Class ucSerialText
         btnMsgType.Image = tsmDecouple.Image
 
         mtMessage.Mask = ""
-        mtMessage.Text = "D_CP"
+        mtMessage.Text = PROTOCOL_DECOUPLE
 
         mtMessage.Enabled = False
 
@@ -134,7 +134,7 @@ Public Class ucSerialText
         btnMsgType.Image = tsmPing.Image
 
         mtMessage.Mask = ""
-        mtMessage.Text = "PING"
+        mtMessage.Text = PROTOCOL_PING
 
         mtMessage.Enabled = False
 
