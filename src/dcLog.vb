@@ -70,15 +70,11 @@ Public Class dcLog
 
     Private Sub _ShowSwitches_Click(sender As Object, e As EventArgs) Handles tsmShowConnEvents.Click, tsmShowMessages.Click, tsmShowPings.Click
         Try
-            With CType(sender, ToolStripMenuItem)
-
-                ' Re-adding every entry from LogStack makes LogFiltering run again with the new
-                ' check states, so rows hidden earlier come back when a switch is turned on.
-                olvLog.ModelFilter = New BrightIdeasSoftware.ModelFilter(AddressOf LogFiltering)
-                olvLog.ClearObjects()
-                olvLog.AddObjects(LogStack)
-
-            End With
+            ' Re-adding every entry from LogStack makes LogFiltering run again with the new
+            ' check states, so rows hidden earlier come back when a switch is turned on.
+            olvLog.ModelFilter = New BrightIdeasSoftware.ModelFilter(AddressOf LogFiltering)
+            olvLog.ClearObjects()
+            olvLog.AddObjects(LogStack)
         Catch ex As Exception
 
         End Try

@@ -49,8 +49,7 @@ Public Class dcMotors
     Private Function RenderXLabel(s As GraphLib.DataSource, idx As Integer) As String
         If s.AutoScaleX Then
             If idx Mod 1 = 0 Then
-                Dim tmp As Integer = CInt(s.Samples(idx).x)
-                Return "" & tmp
+                Return CInt(s.Samples(idx).x).ToString
             Else
                 Return ""
             End If

@@ -404,11 +404,10 @@ Friend Class SerialManager
 
     Private Sub SerialPort_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles spSerial.DataReceived
         'Handle serial port Data received..
-        Dim TempInString As String = spSerial.ReadExisting
         ' DataReceived fires on a port worker thread, and ReadExisting may return partial or
         ' several frames. The queue hands the raw text to the single parser thread, which does the
         ' framing.
-        InputQueue.Enqueue(TempInString)
+        InputQueue.Enqueue(spSerial.ReadExisting)
     End Sub
 #End Region
 

@@ -335,7 +335,7 @@ Partial Friend Module modJoystick
             Else
                 ' Split is limited to 2 parts, so everything after the first '=' stays in the
                 ' value. Lines after the first are expected to be KEY=VALUE.
-                Dim JoystickMapItem() As String = swProfile.ReadLine.ToString.Split("=".ToCharArray(), 2, StringSplitOptions.None)
+                Dim JoystickMapItem() As String = swProfile.ReadLine.Split("=".ToCharArray(), 2, StringSplitOptions.None)
 
                 'Αν ο συνδυασμός αφορά άξονα
                 If JoystickMapItem(0).StartsWith("AXIS") = True Then
